@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Public Class Form1
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         '''''''AUTOUPDATER
-        Dim request As HttpWebRequest = WebRequest.Create("https://updates.example/version.html")
+        Dim request As HttpWebRequest = WebRequest.Create(ConfigurationManager.AppSettings("UpdateUrl"))
         Dim response As HttpWebResponse
         ' GetResponse throws on a network failure or an error status, so the login check below
         ' then never runs.
@@ -14,6 +14,7 @@ Public Class Form1
         ''''READ STREAM TO THE END
         Dim newVersion As String
         newVersion = sr.ReadToEnd
+        response.Close()
         Dim oldVersion As String
         oldVersion = Application.ProductVersion
         If Not newVersion.Contains(oldVersion) Then
@@ -27,15 +28,15 @@ Public Class Form1
         If TextBox1.Text = "Tomas" And TextBox2.Text = "PASSWORD_PLACEHOLDER_1" Then
             ' Shell does not wait for the program. If the file is missing it throws before the
             ' greeting.
-            Shell("C:\Users\Admin\Desktop\Tester\Test1.exe", vbMinimizedFocus)
+            Shell(ConfigurationManager.AppSettings("TesterPath"), vbMinimizedFocus)
             MessageBox.Show("Logging in, Tomas!", "Alureon", MessageBoxButtons.OK, MessageBoxIcon.Information)
             MessageBox.Show("fixed autoupdater, no need to worry my sweet child", "suicidal changelog", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
         ElseIf TextBox1.Text = "Henrik" And TextBox2.Text = "PASSWORD_PLACEHOLDER_2" Then
-            Shell("C:\Users\Admin\Desktop\Tester\Test1.exe", vbMinimizedFocus)
+            Shell(ConfigurationManager.AppSettings("TesterPath"), vbMinimizedFocus)
             MessageBox.Show("Logging in, Henrik!", "Alureon", MessageBoxButtons.OK, MessageBoxIcon.Information)
             MessageBox.Show("fixed autoupdater, no need to worry my sweet child", "suicidal changelog", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
         ElseIf TextBox1.Text = "TestBank" And TextBox2.Text = "Test" Then
-            Shell("C:\Users\Admin\Desktop\Tester\Test1.exe", vbMinimizedFocus)
+            Shell(ConfigurationManager.AppSettings("TesterPath"), vbMinimizedFocus)
             MessageBox.Show("Logging in, Tester!", "Alureon", MessageBoxButtons.OK, MessageBoxIcon.Information)
             MessageBox.Show("fixed autoupdater, no need to worry my sweet child", "suicidal changelog", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
         End If
@@ -54,6 +55,7 @@ Public Class Form1
         ''''READ STREAM TO THE END
         Dim newVersion As String
         newVersion = sr.ReadToEnd
+        response.Close()
         Dim oldVersion As String
         oldVersion = Application.ProductVersion
         If newVersion.Contains(oldVersion) Then

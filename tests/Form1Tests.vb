@@ -1,6 +1,8 @@
 Imports System.Windows.Forms
 Imports Xunit
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class Form1Tests
     <Fact>
     Public Sub OpensTheLoginWindow()
