@@ -46,8 +46,8 @@ Public Class Form1
     ''' <summary>
     ''' This checks a different address than Button1 and also reports when the version is current.
     ''' </summary>
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
-        Dim request As HttpWebRequest = WebRequest.Create("https://paste.example/raw/version")
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Dim request As HttpWebRequest = WebRequest.Create(ConfigurationManager.AppSettings("VersionUrl"))
         Dim response As HttpWebResponse
         response = request.GetResponse()
         ''''READ THE RESPONSE

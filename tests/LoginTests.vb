@@ -90,6 +90,19 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub CheckForUpdatesReportsTheCurrentVersion()
+        Assert.Equal({"You're running the latist Firmware!"}, Click("Button2", "1.0.0.0"))
+        Assert.Equal("", Started())
+    End Sub
+
+    <Fact>
+    Public Sub CheckForUpdatesOpensTheDownloadOfAnotherVersion()
+        Dim boxes = Click("Button2", "2.0.0.0")
+        Assert.Equal({"New update available for Alureon!", "Downloading new update, please do not close Alureon!"}, boxes)
+        Assert.Equal("https://downloads.example/alureon-update" & vbLf, Started())
+    End Sub
+
+    <Fact>
     Public Sub SilentUpdateServerStopsTheLogin()
         server.Kill()
         Assert.Throws(Of WebException)(Sub() Click("Button1", "1.0.0.0", "TestBank", "Test"))
