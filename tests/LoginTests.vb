@@ -105,6 +105,7 @@ Public Class LoginTests
     <Fact>
     Public Sub SilentUpdateServerStopsTheLogin()
         server.Kill()
+        server.WaitForExit()
         Assert.Throws(Of WebException)(Sub() Click("Button1", "1.0.0.0", "TestBank", "Test"))
         Assert.Equal("", Started())
     End Sub
