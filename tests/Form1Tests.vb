@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.Windows.Forms
 Imports Xunit
 
@@ -12,6 +13,23 @@ Public Class Form1Tests
             Assert.True(TypeOf form.Controls("TextBox1") Is TextBox)
             Assert.True(TypeOf form.Controls("TextBox2") Is TextBox)
             Assert.Equal("Login!", form.Controls("Button1").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PasswordBoxShowsTheSameMaskForAnyPassword()
+        Using form As New Form1()
+            form.Show()
+            Dim box = form.Controls("TextBox2")
+            Dim shown = Function(password As String)
+                            box.Text = password
+                            Dim image As New Bitmap(box.Width, box.Height)
+                            box.DrawToBitmap(image, New Rectangle(0, 0, box.Width, box.Height))
+                            Dim png As New IO.MemoryStream()
+                            image.Save(png, Imaging.ImageFormat.Png)
+                            Return png.ToArray()
+                        End Function
+            Assert.Equal(shown("secret"), shown("public"))
         End Using
     End Sub
 End Class

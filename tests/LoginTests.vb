@@ -41,7 +41,7 @@ Public Class LoginTests
         Directory.Delete(dir, True)
     End Sub
 
-    ' Serves the given version, clicks the button and returns the text of each box shown, closing it.
+    ' Serves the given version, clicks the button and returns the text of each box shown, answering OK.
     Private Function Click(button As String, version As String, Optional name As String = "", Optional password As String = "") As List(Of String)
         File.WriteAllText(Path.Combine(dir, "www/version.html"), version)
         File.WriteAllText(Path.Combine(dir, "www/raw/version"), version)
@@ -54,7 +54,7 @@ Public Class LoginTests
                                        For Each box As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
                                            If box.GetType().Name = "MessageBoxForm" Then
                                                boxes.Add(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
-                                               box.Close()
+                                               box.DialogResult = DialogResult.OK
                                            End If
                                        Next
                                    End Sub
@@ -103,10 +103,13 @@ Public Class LoginTests
     End Sub
 
     <Fact>
-    Public Sub SilentUpdateServerStopsTheLogin()
+    Public Sub SilentUpdateServerLetsTheLoginRunAndReportsTheCheck()
         server.Kill()
         server.WaitForExit()
-        Assert.Throws(Of WebException)(Sub() Click("Button1", "1.0.0.0", "TestBank", "Test"))
-        Assert.Equal("", Started())
+        Assert.Equal({"Logging in, Tester!", "fixed autoupdater, no need to worry my sweet child"}, Click("Button1", "1.0.0.0", "TestBank", "Test"))
+        Assert.Equal(tester & vbLf, Started())
+        Dim boxes = Click("Button2", "1.0.0.0")
+        Assert.Single(boxes)
+        Assert.NotEqual("You're running the latist Firmware!", boxes(0))
     End Sub
 End Class
