@@ -65,41 +65,45 @@ Public Class LoginTests
         Return boxes
     End Function
 
-    Private Function Started() As String
-        Return If(File.Exists(log), File.ReadAllText(log), "")
+    ' What the stand-ins were started as, sorted: the browser and the tester start side by side,
+    ' so either may log first.
+    Private Function Started() As String()
+        Dim lines = If(File.Exists(log), File.ReadAllLines(log), New String() {})
+        Array.Sort(lines, StringComparer.Ordinal)
+        Return lines
     End Function
 
     <Fact>
     Public Sub RightPasswordStartsTheTesterAndGreets()
         Dim boxes = Click("Button1", "1.0.0.0", "Henrik", "PASSWORD_PLACEHOLDER_2")
         Assert.Equal({"Logging in, Henrik!", "fixed autoupdater, no need to worry my sweet child"}, boxes)
-        Assert.Equal(tester & vbLf, Started())
+        Assert.Equal({tester}, Started())
     End Sub
 
     <Fact>
     Public Sub WrongPasswordShowsNothing()
         Assert.Empty(Click("Button1", "1.0.0.0", "Henrik", "Test"))
-        Assert.Equal("", Started())
+        Assert.Empty(Started())
     End Sub
 
     <Fact>
     Public Sub OutdatedVersionOpensTheDownloadThenLogsIn()
         Dim boxes = Click("Button1", "2.0.0.0", "TestBank", "Test")
         Assert.Equal({"New update available for Alureon!", "Downloading new update, please do not close Alureon!", "Logging in, Tester!", "fixed autoupdater, no need to worry my sweet child"}, boxes)
-        Assert.Equal("https://downloads.example/alureon-update" & vbLf & tester & vbLf, Started())
+        Assert.Equal({tester, "https://downloads.example/alureon-update"}, Started())
     End Sub
 
     <Fact>
     Public Sub CheckForUpdatesReportsTheCurrentVersion()
         Assert.Equal({"You're running the latist Firmware!"}, Click("Button2", "1.0.0.0"))
-        Assert.Equal("", Started())
+        Assert.Empty(Started())
     End Sub
 
     <Fact>
     Public Sub CheckForUpdatesOpensTheDownloadOfAnotherVersion()
         Dim boxes = Click("Button2", "2.0.0.0")
         Assert.Equal({"New update available for Alureon!", "Downloading new update, please do not close Alureon!"}, boxes)
-        Assert.Equal("https://downloads.example/alureon-update" & vbLf, Started())
+        Assert.Equal({"https://downloads.example/alureon-update"}, Started())
     End Sub
 
     <Fact>
@@ -107,7 +111,7 @@ Public Class LoginTests
         server.Kill()
         server.WaitForExit()
         Assert.Equal({"Logging in, Tester!", "fixed autoupdater, no need to worry my sweet child"}, Click("Button1", "1.0.0.0", "TestBank", "Test"))
-        Assert.Equal(tester & vbLf, Started())
+        Assert.Equal({tester}, Started())
         Dim boxes = Click("Button2", "1.0.0.0")
         Assert.Single(boxes)
         Assert.NotEqual("You're running the latist Firmware!", boxes(0))
